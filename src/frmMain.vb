@@ -33,10 +33,18 @@ Public Class frmMain
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\MP_Bella_Italia.s2m") And My.Computer.FileSystem.FileExists(Application.StartupPath & "\MP_Bella_Italia.bmp") Then
             ' The label holds the install dir read at load; the map folder is appended in place
             ' and used as the copy target.
+            ' A failed copy puts the install dir back, so a retry appends the map folder once.
+            Dim s2Path As String = txtPath.Text
             txtPath.Text = txtPath.Text & "\data\game\maps\Freegamemaps"
-            ' True overwrites map files from an earlier install.
-            My.Computer.FileSystem.CopyFile((Application.StartupPath & "\MP_Bella_Italia.s2m"), (txtPath.Text & "\MP_Bella_Italia.s2m"), True)
-            My.Computer.FileSystem.CopyFile((Application.StartupPath & "\MP_Bella_Italia.bmp"), (txtPath.Text & "\MP_Bella_Italia.bmp"), True)
+            Try
+                ' True overwrites map files from an earlier install.
+                My.Computer.FileSystem.CopyFile((Application.StartupPath & "\MP_Bella_Italia.s2m"), (txtPath.Text & "\MP_Bella_Italia.s2m"), True)
+                My.Computer.FileSystem.CopyFile((Application.StartupPath & "\MP_Bella_Italia.bmp"), (txtPath.Text & "\MP_Bella_Italia.bmp"), True)
+            Catch ex As Exception
+                txtPath.Text = s2Path
+                MsgBox("Die Map konnte nicht installiert werden: " & ex.Message & vbCrLf & vbCrLf & "Beende das Spiel oder starte dieses Install-Tool als Administrator und versuche es noch einmal.", MsgBoxStyle.Critical, "Installation fehlgeschlagen")
+                Exit Sub
+            End Try
             MsgBox("Bitte denke daran, dass das Spiel neu gestartet werden muss, sonst wird die Karte nicht gelistet!" & vbCrLf & vbCrLf & "In der Kartenauswahl findest du die Karte als MP_Bella_Italia." & vbCrLf & vbCrLf & "Viel Spaß wünscht www.kartenfreunde.example!", MsgBoxStyle.Information, "Erfolgreich Installiert")
             ' The readme opens here only if the Beschreibung button has not already opened it; the
             ' form stays hidden for 5000 ms before End stops the process.

@@ -119,6 +119,15 @@ Public Class ProgramTests
         Assert.Equal({"readme"}, Opened())
     End Sub
 
+    <Fact>
+    Sub InstallThatCannotCopySaysSoAndKeepsRunning()
+        Directory.CreateDirectory(Path.Combine(MapFolder, "MP_Bella_Italia.s2m"))
+        Start()
+        Click("^Installieren$")
+        Confirm("^Installation fehlgeschlagen$")
+        Assert.False(Program.HasExited)
+    End Sub
+
     ' Beschreibung
     <Fact>
     Sub DescriptionOpensTheReadmeAndALaterInstallDoesNotOpenItAgain()
