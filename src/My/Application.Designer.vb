@@ -5,7 +5,6 @@ Namespace My
         Public Sub New()
             MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
             Me.EnableVisualStyles = True
-            Me.SaveMySettingsOnExit = True
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
